@@ -1,6 +1,5 @@
-/* Stand-in for KERNEL32.DLL under Mono: only the two ini calls that src/main.vb declares,
-   on a plain ini file ([section] and key=value lines, names compared without case).
-   On Windows the real DLL serves and this file is not built. */
+/* Stand-in for KERNEL32.DLL under Mono: the two ini calls that src/main.vb declares, on a plain
+   ini file ([section] and key=value lines, names compared without case). */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -28,8 +27,7 @@ static char *trim(char *s)
     return s;
 }
 
-/* Reads a copy of one line: 1 and *section set where it is "[section]", 2 and *key, *value
-   set where it is "key=value", else 0. */
+/* 1 for a "[section]" line, 2 for "key=value", else 0; the parts point into copy. */
 static int parse(const char *line, char *copy, char **section, char **key, char **value)
 {
     char *s, *eq;
@@ -78,48 +76,37 @@ int GetPrivateProfileStringA(const char *lpAppName, const char *lpKeyName, const
 int WritePrivateProfileStringA(const char *lpAppName, const char *lpKeyName, const char *lpString,
                                const char *lpFileName)
 {
-    char line[4096], copy[4096], *section, *key, *value, *old = NULL, *p;
-    long size = 0;
-    size_t len;
+    char line[4096], copy[4096], *section, *key, *value, *out = NULL;
+    size_t size = 0;
     int in = 0, done = 0, kind, ok;
-    FILE *f = open_ini(lpFileName, "r");
+    FILE *f = open_ini(lpFileName, "r"), *m = open_memstream(&out, &size);
 
-    /* The old file is read whole, then written back with the key set. */
-    if (f) {
-        fseek(f, 0, SEEK_END);
-        size = ftell(f);
-        rewind(f);
-        old = calloc(size + 1, 1);
-        size = (long)fread(old, 1, size, f);
-        fclose(f);
-    }
-    if ((f = open_ini(lpFileName, "w")) == NULL) {
-        free(old);
-        return 0;
-    }
-    for (p = old; p && *p; p += len) {
-        len = strcspn(p, "\n") + (p[strcspn(p, "\n")] == '\n');
-        len = len < sizeof line ? len : sizeof line - 1;
-        memcpy(line, p, len);
-        line[len] = '\0';
+    /* The file is copied to memory with the key set, then written back. */
+    while (f && fgets(line, sizeof line, f)) {
         kind = parse(line, copy, &section, &key, &value);
         if (kind == 1 && in && !done) {
-            fprintf(f, "%s=%s\n", lpKeyName, lpString);
+            fprintf(m, "%s=%s\n", lpKeyName, lpString);
             done = 1;
         }
         if (kind == 1)
             in = strcasecmp(section, lpAppName) == 0;
         if (kind == 2 && in && !done && strcasecmp(key, lpKeyName) == 0) {
-            fprintf(f, "%s=%s\n", lpKeyName, lpString);
+            fprintf(m, "%s=%s\n", lpKeyName, lpString);
             done = 1;
-        } else if (fputs(line, f) >= 0 && line[len - 1] != '\n')
-            fputc('\n', f);
+        } else if (fputs(line, m) >= 0 && line[strlen(line) - 1] != '\n')
+            fputc('\n', m);
     }
+    if (f)
+        fclose(f);
     if (!done && !in)
-        fprintf(f, "[%s]\n", lpAppName);
+        fprintf(m, "[%s]\n", lpAppName);
     if (!done)
-        fprintf(f, "%s=%s\n", lpKeyName, lpString);
-    ok = fclose(f) == 0;
-    free(old);
+        fprintf(m, "%s=%s\n", lpKeyName, lpString);
+    fclose(m);
+    f = open_ini(lpFileName, "w");
+    ok = f != NULL && fwrite(out, 1, size, f) == size;
+    if (f != NULL)
+        ok = fclose(f) == 0 && ok;
+    free(out);
     return ok;
 }

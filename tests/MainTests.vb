@@ -14,8 +14,7 @@ Public Class MainTests
         Return dir
     End Function
 
-    ' Clicks the button on the shown window and returns the caption and the text of the
-    ' message box it opens, closing the box, which blocks until then.
+    ' Clicks the button; returns the caption and text of the message box it opens, and closes it.
     Private Shared Function ClickAndReadBox(button As Button) As String()
         Dim seen As String() = Nothing
         Dim timer As New Timer With {.Interval = 100}
