@@ -76,11 +76,17 @@ Public Class main
 
             Me.Cursor = Cursors.WaitCursor
 
-            For Each path As String In files
-                ' A file with the same name in the target folder is overwritten.
-                System.IO.File.Copy(path, wkSaki & "\" & System.IO.Path.GetFileName(path), True)
-                icnt = icnt + 1
-            Next
+            Try
+                For Each path As String In files
+                    ' A file with the same name in the target folder is overwritten.
+                    System.IO.File.Copy(path, wkSaki & "\" & System.IO.Path.GetFileName(path), True)
+                    icnt = icnt + 1
+                Next
+            Catch ex As Exception
+                Me.Cursor = Cursors.Arrow
+                MessageBox.Show(ex.Message)
+                Return
+            End Try
 
             Me.Cursor = Cursors.Arrow
 

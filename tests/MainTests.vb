@@ -62,6 +62,24 @@ Public Class MainTests
         Assert.Equal("a.bak", File.ReadAllText(Path.Combine(saki, "a.bak")))
     End Sub
 
+    <Fact>
+    Public Sub バックアップ開始_ReportsAFileInUse()
+        Dim moto = NewFolder("a.bak")
+        Dim saki = NewFolder("a.bak")
+        Dim frm = Global.BkfCopy.My.MyProject.Forms.main
+        frm.IniFileWrite("BACKUP", "MOTO", moto, IniPath)
+        frm.IniFileWrite("BACKUP", "SAKI", saki, IniPath)
+        frm.Show()
+
+        Using File.OpenRead(Path.Combine(saki, "a.bak"))
+            Dim box = ClickAndReadBox(frm.btn実行)
+
+            Assert.Contains("a.bak", box(1))
+            Assert.NotEqual(Cursors.WaitCursor, frm.Cursor)
+            frm.Close()
+        End Using
+    End Sub
+
     <Theory>
     <InlineData(False, True, "a.bak", "フォルダ確認", "バックアップ元のフォルダを確認して下さい")>
     <InlineData(True, False, "a.bak", "フォルダ確認", "バックアップ先のフォルダを確認して下さい")>
