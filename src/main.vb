@@ -16,15 +16,13 @@ Public Class main
     Declare Function GetPrivateProfileString Lib "KERNEL32.DLL" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefValue As String, ByVal lpReturnedString As String, ByVal nSize As Int32, ByVal lpFileName As String) As Int32
 
     Function IniFileRead(ByVal SecName As String, ByVal KeyName As String, ByVal DefValue As String, ByVal Filename As String) As String
-        Dim wkData As String
         Dim tmpdata As String
         ' The buffer holds 255 characters, so a longer value comes back truncated.
         tmpdata = Space(255)
         Call GetPrivateProfileString(SecName, KeyName, DefValue, tmpdata, Len(tmpdata), Filename)
         ' The API ends the value with a null character, so only the text before it is kept. For
         ' example, "D:\data" returns 7 characters followed by a null, and Left takes those 7.
-        wkData = Microsoft.VisualBasic.Left(tmpdata, InStr(tmpdata, Chr(0)) - 1)
-        IniFileRead = wkData
+        IniFileRead = Microsoft.VisualBasic.Left(tmpdata, InStr(tmpdata, Chr(0)) - 1)
     End Function
 
     Sub IniFileWrite(ByVal SecName As String, ByVal KeyName As String, ByVal Param As String, ByVal Filename As String)
