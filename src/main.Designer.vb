@@ -26,7 +26,7 @@ Partial Class main
         Me.btn終了 = New System.Windows.Forms.Button()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ファイル設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.フォルダ設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -61,16 +61,16 @@ Partial Class main
         '
         '設定ToolStripMenuItem
         '
-        Me.設定ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ファイル設定ToolStripMenuItem})
+        Me.設定ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.フォルダ設定ToolStripMenuItem})
         Me.設定ToolStripMenuItem.Name = "設定ToolStripMenuItem"
         Me.設定ToolStripMenuItem.Size = New System.Drawing.Size(41, 20)
         Me.設定ToolStripMenuItem.Text = "設定"
         '
-        'ファイル設定ToolStripMenuItem
+        'フォルダ設定ToolStripMenuItem
         '
-        Me.ファイル設定ToolStripMenuItem.Name = "ファイル設定ToolStripMenuItem"
-        Me.ファイル設定ToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.ファイル設定ToolStripMenuItem.Text = "フォルダ設定"
+        Me.フォルダ設定ToolStripMenuItem.Name = "フォルダ設定ToolStripMenuItem"
+        Me.フォルダ設定ToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.フォルダ設定ToolStripMenuItem.Text = "フォルダ設定"
         '
         'main
         '
@@ -97,6 +97,6 @@ Partial Class main
     Friend WithEvents btn終了 As System.Windows.Forms.Button
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents 設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ファイル設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents フォルダ設定ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

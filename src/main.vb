@@ -34,7 +34,7 @@ Public Class main
         Me.Close()
     End Sub
 
-    Private Sub ファイル設定ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ファイル設定ToolStripMenuItem.Click
+    Private Sub フォルダ設定ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles フォルダ設定ToolStripMenuItem.Click
         Dim frm As New settei
         frm.ShowDialog()
         Return
